@@ -1,0 +1,115 @@
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Test helpers: a scratch working folder with the shipped Source\ files, the program's start,
+''' and answers to the modal windows that it opens.
+''' </summary>
+Module Hilfen
+
+    ''' <summary>
+    ''' Makes a new scratch folder, copies the Source\ files from the test output into it and makes
+    ''' it the working directory, as the program is started from its output folder.
+    ''' </summary>
+    Function Arbeitsordner_Anlegen() As String
+        Dim Ziel As String = Path.Combine(Path.GetTempPath(), "wb40-" & Guid.NewGuid().ToString("N"))
+        Dim Quelle As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Source")
+        For Each Datei As String In Directory.GetFiles(Quelle, "*", SearchOption.AllDirectories)
+            Dim Neu As String = Path.Combine(Ziel, "Source", Datei.Substring(Quelle.Length + 1))
+            Directory.CreateDirectory(Path.GetDirectoryName(Neu))
+            File.Copy(Datei, Neu)
+        Next
+        Environment.CurrentDirectory = Ziel
+        Return Ziel
+    End Function
+
+    ''' <summary>
+    ''' Runs Oeffnen, which opens a modal window, and answers it: a timer on this thread finds the
+    ''' first open form for which Passt is true and runs Aktion on it while the window's loop runs.
+    ''' An exception in Aktion closes that form and is thrown again here.
+    ''' </summary>
+    Sub Modal(ByVal Oeffnen As Action, ByVal Passt As Func(Of Form, Boolean), ByVal Aktion As Action(Of Form))
+        Dim Gefunden As Boolean = False
+        Dim Fehler As Exception = Nothing
+        Dim Uhr As New Timer With {.Interval = 50}
+        AddHandler Uhr.Tick, Sub()
+                                 For Each f As Form In Application.OpenForms
+                                     If f.Visible AndAlso Passt(f) Then
+                                         Uhr.Stop()
+                                         Gefunden = True
+                                         Try
+                                             Aktion(f)
+                                         Catch ex As Exception
+                                             Fehler = ex
+                                             f.Close()
+                                         End Try
+                                         Exit For
+                                     End If
+                                 Next
+                             End Sub
+        Uhr.Start()
+        Try
+            Oeffnen()
+        Finally
+            Uhr.Dispose()
+        End Try
+        If Fehler IsNot Nothing Then Throw New Exception("Fehler im Dialog", Fehler)
+        Assert.True(Gefunden, "Der erwartete Dialog wurde nicht gezeigt.")
+    End Sub
+
+    ''' <summary>The button of a form, or of a message box, that shows the given text.</summary>
+    Function Knopf(ByVal f As Form, ByVal Text As String) As Button
+        Return f.Controls.OfType(Of Button)().First(Function(b) b.Text = Text)
+    End Function
+
+    Function IstMeldung(ByVal f As Form) As Boolean
+        Return f.GetType().Name = "MessageBoxForm"
+    End Function
+
+    ''' <summary>The text of a message box (Mono's MessageBoxForm keeps it in a private field).</summary>
+    Function Meldungstext(ByVal f As Form) As String
+        Return CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+    End Function
+
+    ''' <summary>
+    ''' Starts the program as Main does, with a new frmHaupt, and keeps using the trial in the
+    ''' advert that its Load shows.
+    ''' </summary>
+    Function Starte() As frmHaupt
+        Dim Haupt As New frmHaupt
+        Modal(AddressOf Haupt.Show, Function(f) TypeOf f Is frmAdvertise, Sub(f) Knopf(f, "Testversion weiternutzen").PerformClick())
+        Return Haupt
+    End Function
+
+End Module
+
+''' <summary>
+''' Each test starts as a new run of the program would: in its own scratch folder, with the
+''' module state of a fresh process. Afterwards its windows are closed and the folder removed.
+''' </summary>
+Public MustInherit Class ProgrammTest
+    Implements IDisposable
+
+    Protected ReadOnly Ordner As String = Arbeitsordner_Anlegen()
+
+    Public Sub New()
+        WordCounter = 0
+        SuchIndex = 0
+        Erase Statistik
+    End Sub
+
+    Protected Function Datei(ByVal Name As String) As String
+        Return Path.Combine(Ordner, "Source", Name)
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            f.Dispose()
+        Next
+        MasterVersion = False
+        Environment.CurrentDirectory = Path.GetTempPath()
+        Directory.Delete(Ordner, True)
+    End Sub
+
+End Class

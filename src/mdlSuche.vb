@@ -15,11 +15,12 @@ Module mdlSuche
 
         ' Scans ViewWB from SuchIndex onward and stops at the first row whose keywords match.
         ' SuchIndex then points at that row, so the next search must start at SuchIndex + 1.
-        ' Without a match SuchIndex ends at ViewWB.Count. If SuchIndex already starts there,
-        ' ErgebnisFound keeps the caller's value.
+        ' Without a match SuchIndex ends at ViewWB.Count and ErgebnisFound is False, also when
+        ' SuchIndex already starts there.
         Dim iCount As Integer
         Dim iCurArrInd As Integer              ' Wortarray-Index
         Dim Wortarray() As String              ' Bildet die Stichwörter als Array ab
+        ErgebnisFound = False
 
         ' ab aktuellem SuchIndex durchsuchen 
         While SuchIndex <= ViewWB.Count - 1    ' -1 da bei 0 angefangen wird zu zählen 

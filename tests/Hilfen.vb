@@ -24,38 +24,51 @@ Module Hilfen
         Return Ziel
     End Function
 
+    ''' <summary>What became of an answer that Antworte prepared.</summary>
+    Class Antwort
+        Public Gefunden As Boolean
+        Public Fehler As Exception
+        Public Uhr As New Timer With {.Interval = 50}
+    End Class
+
     ''' <summary>
-    ''' Runs Oeffnen, which opens a modal window, and answers it: a timer on this thread finds the
-    ''' first open form for which Passt is true and runs Aktion on it while the window's loop runs.
-    ''' An exception in Aktion closes that form and is thrown again here.
+    ''' Prepares the answer to a window that is yet to open: a timer on this thread finds the first
+    ''' open form for which Passt is true and runs Aktion on it, so it reaches a modal window while
+    ''' its loop runs. An exception in Aktion is kept and closes that form.
     ''' </summary>
+    Function Antworte(ByVal Passt As Func(Of Form, Boolean), ByVal Aktion As Action(Of Form)) As Antwort
+        Dim a As New Antwort
+        AddHandler a.Uhr.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms
+                                       If f.Visible AndAlso Passt(f) Then
+                                           a.Uhr.Stop()
+                                           a.Gefunden = True
+                                           Try
+                                               Aktion(f)
+                                           Catch ex As Exception
+                                               a.Fehler = ex
+                                               f.Close()
+                                           End Try
+                                           Exit For
+                                       End If
+                                   Next
+                               End Sub
+        a.Uhr.Start()
+        Return a
+    End Function
+
+    ''' <summary>Stops the answer's timer, throws what its action threw and tells whether it ran.</summary>
+    Function Beantwortet(ByVal a As Antwort) As Boolean
+        a.Uhr.Dispose()
+        If a.Fehler IsNot Nothing Then Throw New Exception("Fehler im Dialog", a.Fehler)
+        Return a.Gefunden
+    End Function
+
+    ''' <summary>Runs Oeffnen, which shows a modal window, and answers that window.</summary>
     Sub Modal(ByVal Oeffnen As Action, ByVal Passt As Func(Of Form, Boolean), ByVal Aktion As Action(Of Form))
-        Dim Gefunden As Boolean = False
-        Dim Fehler As Exception = Nothing
-        Dim Uhr As New Timer With {.Interval = 50}
-        AddHandler Uhr.Tick, Sub()
-                                 For Each f As Form In Application.OpenForms
-                                     If f.Visible AndAlso Passt(f) Then
-                                         Uhr.Stop()
-                                         Gefunden = True
-                                         Try
-                                             Aktion(f)
-                                         Catch ex As Exception
-                                             Fehler = ex
-                                             f.Close()
-                                         End Try
-                                         Exit For
-                                     End If
-                                 Next
-                             End Sub
-        Uhr.Start()
-        Try
-            Oeffnen()
-        Finally
-            Uhr.Dispose()
-        End Try
-        If Fehler IsNot Nothing Then Throw New Exception("Fehler im Dialog", Fehler)
-        Assert.True(Gefunden, "Der erwartete Dialog wurde nicht gezeigt.")
+        Dim a As Antwort = Antworte(Passt, Aktion)
+        Oeffnen()
+        Assert.True(Beantwortet(a), "Der erwartete Dialog wurde nicht gezeigt.")
     End Sub
 
     ''' <summary>The button of a form, or of a message box, that shows the given text.</summary>

@@ -224,7 +224,7 @@ Partial Class frmVokabeltrainer
         Me.Controls.Add(Me.cmdOK)
         Me.Controls.Add(Me.grpAntwort)
         Me.Controls.Add(Me.lblSuchbegriff)
-        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
+        Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.Menu = Me.MainMenu1

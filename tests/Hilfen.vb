@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.Reflection
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
@@ -83,6 +84,35 @@ Module Hilfen
     ''' <summary>The text of a message box (Mono's MessageBoxForm keeps it in a private field).</summary>
     Function Meldungstext(ByVal f As Form) As String
         Return CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+    End Function
+
+    ''' <summary>
+    ''' What the screen shows of a control, in a rectangle of its client coordinates (a negative Y
+    ''' reaches above the client area).
+    ''' </summary>
+    Function Bildschirm(ByVal c As Control, ByVal Bereich As Rectangle) As Bitmap
+        Application.DoEvents()
+        Dim Bild As New Bitmap(Bereich.Width, Bereich.Height)
+        Using g As Graphics = Graphics.FromImage(Bild)
+            g.CopyFromScreen(c.PointToScreen(Bereich.Location), Point.Empty, Bereich.Size)
+        End Using
+        Return Bild
+    End Function
+
+    ''' <summary>The pixels of a picture for which Passt is true.</summary>
+    Function Punkte(ByVal Bild As Bitmap, ByVal Passt As Func(Of Color, Boolean)) As Integer
+        Dim Anzahl As Integer = 0
+        For x As Integer = 0 To Bild.Width - 1
+            For y As Integer = 0 To Bild.Height - 1
+                If Passt(Bild.GetPixel(x, y)) Then Anzahl += 1
+            Next
+        Next
+        Return Anzahl
+    End Function
+
+    ''' <summary>Black, as text is drawn.</summary>
+    Function Schwarz(ByVal c As Color) As Boolean
+        Return c.R < 60 And c.G < 60 And c.B < 60
     End Function
 
     ''' <summary>

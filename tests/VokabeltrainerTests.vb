@@ -5,6 +5,7 @@ Public Class VokabeltrainerTests
 
     Private ReadOnly Haupt As frmHaupt = Starte()
     Private AnzeigeStarts As String
+    Private StartsGezeichnet As Boolean
 
     ''' <summary>
     ''' Opens the trainer from the main menu: OK in its trial advert, which records the starts
@@ -15,6 +16,7 @@ Public Class VokabeltrainerTests
                                           Sub(f)
                                               Dim w As frmAdvertise_VokabelTrain = DirectCast(f, frmAdvertise_VokabelTrain)
                                               AnzeigeStarts = w.lblAnzVokTr.Text
+                                              StartsGezeichnet = Punkte(Bildschirm(w.lblAnzVokTr, w.lblAnzVokTr.ClientRectangle), AddressOf Schwarz) > 0
                                               w.cmdOK.PerformClick()
                                           End Sub)
         Dim Training As Antwort = Antworte(Function(f) TypeOf f Is frmVokabeltrainer, Sub(f) Aktion(DirectCast(f, frmVokabeltrainer)))
@@ -35,6 +37,7 @@ Public Class VokabeltrainerTests
     Sub Testversion_ZaehltDieStartsUndSperrtBeiNull()
         Assert.True(Trainer(Sub(v) v.Close()))
         Assert.Equal("10", AnzeigeStarts)
+        Assert.True(StartsGezeichnet)
         Assert.Equal(9, Optionen.AnzVokabelTr)
 
         Optionen.AnzVokabelTr = 0
@@ -122,20 +125,8 @@ Public Class VokabeltrainerTests
     ''' that frmStatistik draws in.
     ''' </summary>
     Private Shared Function Rot_Bei(ByVal Grafik As PictureBox, ByVal X As Single, ByVal Y As Single) As Integer
-        Application.DoEvents()
-        Dim Bild As New Bitmap(Grafik.ClientSize.Width, Grafik.ClientSize.Height)
-        Using g As Graphics = Graphics.FromImage(Bild)
-            g.CopyFromScreen(Grafik.PointToScreen(Point.Empty), Point.Empty, Bild.Size)
-        End Using
-        Dim Anzahl As Integer = 0
-        Dim px As Integer = CInt(X * Grafik.Width / 150), py As Integer = CInt(Y * Grafik.Height / 100)
-        For i As Integer = px - 3 To px + 3
-            For j As Integer = py - 3 To py + 3
-                Dim c As Color = Bild.GetPixel(i, j)
-                If c.R > 200 And c.G < 80 And c.B < 80 Then Anzahl += 1
-            Next
-        Next
-        Return Anzahl
+        Dim Mitte As New Point(CInt(X * Grafik.Width / 150), CInt(Y * Grafik.Height / 100))
+        Return Punkte(Bildschirm(Grafik, New Rectangle(Mitte.X - 3, Mitte.Y - 3, 7, 7)), Function(c) c.R > 200 And c.G < 80 And c.B < 80)
     End Function
 
     <Fact>
@@ -145,6 +136,8 @@ Public Class VokabeltrainerTests
         Dim RotVorher, RotNachher As Integer
         Assert.True(Trainer(
             Sub(v)
+                ' The trainer's menu ("Datei") is on the screen, above its client area.
+                Assert.True(Punkte(Bildschirm(v, New Rectangle(0, -SystemInformation.MenuHeight, 40, SystemInformation.MenuHeight)), AddressOf Schwarz) > 0)
                 Modal(AddressOf v.mnuStatistik.PerformClick, Function(f) TypeOf f Is frmStatistik,
                       Sub(f)
                           Dim s As frmStatistik = DirectCast(f, frmStatistik)

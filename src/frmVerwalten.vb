@@ -220,7 +220,7 @@ Partial Public Class frmVerwalten
             ' nothing, and only the first matching row is taken.
             If txtSprache_1.Text <> "" And InStr(grdTabelle.Item(i, 0), txtSprache_1.Text) = 1 Then
                 grdTabelle.Select(i)
-                If grdTabelle.CurrentRowIndex <> i Then grdTabelle.CurrentRowIndex = i 'damit neue Eingabe wieder als Suchstring dient
+                If grdTabelle.CurrentRowIndex <> i Then grdTabelle.CurrentRowIndex = i : txtSprache_1.Focus() 'damit neue Eingabe wieder als Suchstring dient
                 ' Setting CurrentRowIndex moves the current cell, and that handler overwrites this
                 ' box with the whole entry. This puts the typed prefix back, so the next keystroke
                 ' still searches from what the user typed.

@@ -86,6 +86,21 @@ Module Hilfen
         Return CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
     End Function
 
+    ''' <summary>The control of c that holds the keyboard focus, or Nothing.</summary>
+    Function Fokus(ByVal c As Control) As Control
+        If c.Focused Then Return c
+        Return c.Controls.Cast(Of Control)().Select(Function(k) Fokus(k)).FirstOrDefault(Function(k) k IsNot Nothing)
+    End Function
+
+    ''' <summary>Types Text into a window: each character reaches the control that holds the focus then.</summary>
+    Sub Tippen(ByVal f As Form, ByVal Text As String)
+        For Each Zeichen As Char In Text
+            Dim Ziel As Control = Fokus(f)
+            Dim m As Message = Message.Create(Ziel.Handle, &H102, New IntPtr(AscW(Zeichen)), IntPtr.Zero) 'WM_CHAR
+            GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Ziel, New Object() {m})
+        Next
+    End Sub
+
     ''' <summary>
     ''' What the screen shows of a control, in a rectangle of its client coordinates (a negative Y
     ''' reaches above the client area).

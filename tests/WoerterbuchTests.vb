@@ -38,11 +38,16 @@ Public Class WoerterbuchTests
     Sub Bearbeiten_TippenWaehltDieZeileUndEingabenWerdenBereinigt()
         MasterVersion = True
         Verwalten(Sub(v)
-                      v.txtSprache_1.Text = "h"
-                      v.txtSprache_1.Text = "hu"
-                      Dim Zeile As Integer = Enumerable.Range(0, ViewWB.Count).First(Function(i) CStr(ViewWB(i)(0)).StartsWith("hu"))
+                      ' Typed into the focused box: "s" moves the grid to another row, and the box
+                      ' keeps the focus, so "kr" extends the prefix.
+                      v.txtSprache_1.Focus()
+                      Tippen(v, "s")
+                      Assert.NotEqual(0, v.grdTabelle.CurrentRowIndex)
+                      Assert.Same(v.txtSprache_1, Fokus(v))
+                      Tippen(v, "kr")
+                      Dim Zeile As Integer = Enumerable.Range(0, ViewWB.Count).First(Function(i) CStr(ViewWB(i)(0)).StartsWith("skr"))
                       Assert.Equal(Zeile, v.grdTabelle.CurrentRowIndex)
-                      Assert.Equal("hu", v.txtSprache_1.Text)
+                      Assert.Equal("skr", v.txtSprache_1.Text)
                       Assert.Equal(CStr(ViewWB(Zeile)(1)), v.txtStichw_1.Text)
                       Assert.Equal(CStr(ViewWB(Zeile)(2)), v.txtSprache_2.Text)
 

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 Public Class HauptfensterTests
     Inherits ProgrammTest
 
@@ -7,7 +5,8 @@ Public Class HauptfensterTests
 
     ''' <summary>Enter in the search box, as a key press reaches it.</summary>
     Private Sub Enter_Druecken()
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Haupt.txtSuche, New Object() {New KeyPressEventArgs(Chr(13))})
+        Haupt.txtSuche.Focus()
+        Tippen(Haupt, Chr(13))
     End Sub
 
     ''' <summary>Presses Suchen until no more match is found; returns the source words shown.</summary>

@@ -63,8 +63,8 @@ Partial Public Class frmInvert
             Do While Orientierung2 <= InvWB.Rows.Count - 1
                 ' Of the rows sharing the German word of row Orientierung1, that row keeps it and
                 ' the others are dropped, so their Swedish meanings are lost rather than merged.
-                If (InvWB.Rows(Orientierung1)(0) = InvWB.Rows(Orientierung2)(0)) And Not (Orientierung1 = Orientierung2) Then InvWB.Rows.Remove(InvWB.Rows(Orientierung2))
-                Orientierung2 = Orientierung2 + 1
+                ' A removal moves the next row up to Orientierung2, so the index advances only otherwise.
+                If (InvWB.Rows(Orientierung1)(0) = InvWB.Rows(Orientierung2)(0)) And Not (Orientierung1 = Orientierung2) Then InvWB.Rows.Remove(InvWB.Rows(Orientierung2)) Else Orientierung2 = Orientierung2 + 1
             Loop
             Orientierung1 = Orientierung1 + 1
         Loop
@@ -338,7 +338,7 @@ Partial Public Class frmInvert
             DataRowSync(1) = Table_2.Rows(i)(1)
             DataRowSync(2) = Table_2.Rows(i)(2)
             For j = 0 To Table_1.Rows.Count - 1
-                If (DataRowSync(0) = SyncInvWB.Rows(j)(0)) Then
+                If (DataRowSync(0) = Table_1.Rows(j)(0)) Then
                     Eintrag_gefunden = True
                     Table_1.Rows(j)(0) = DataRowSync(0)
                     Table_1.Rows(j)(1) = DataRowSync(1)

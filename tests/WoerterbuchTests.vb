@@ -94,6 +94,10 @@ Public Class WoerterbuchTests
     Sub Invertieren_SchreibtDieDateienJedesSchrittes()
         MasterVersion = True
         File.WriteAllLines(Datei("WB_EntfDeSe.wb"), New String() {"$", "Brot, das; -e", "Brot, Brote", "bröd; -et; ="})
+        ' A third "sprechen" right after prat|a and tal|a.
+        Dim Snacka As DataRow = WB.NewRow()
+        Snacka.ItemArray = New Object() {"snack|a; -r", "snacka, snackar, snackade", "sprechen"}
+        WB.Rows.InsertAt(Snacka, 26)
         Dim Entfernt As String = Nothing
         Verwalten(Sub(v)
                       Modal(AddressOf v.cmdInvert.PerformClick, Function(f) TypeOf f Is frmInvert,
@@ -110,10 +114,12 @@ Public Class WoerterbuchTests
                       v.Close()
                   End Sub)
 
-        ' 56 Swedish entries give 54 German words: "sprechen" and "schön" stand twice.
+        ' 57 Swedish entries give 54 German words: "sprechen" stands three times, "schön" twice.
+        ' The first of them keeps the word.
         Dim Inv As List(Of String()) = Eintraege("WB_Inv_De_Se.wb")
         Assert.Equal(54, Inv.Count)
         Assert.Equal(54, Inv.Select(Function(e) e(0)).Distinct().Count())
+        Assert.Equal("prat|a; -r", Inv.First(Function(e) e(0) = "sprechen")(2))
         Assert.Equal(New String() {"Hund, der; -e", "Hund, der; -e", "hund; -en; -ar"}, Inv.First(Function(e) e(0) = "Hund, der; -e"))
 
         ' The German-Swedish dictionary wins and brings its three German-only words.

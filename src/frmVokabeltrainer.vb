@@ -29,7 +29,8 @@ Public Class frmVokabeltrainer
     Dim StatGesp As Boolean = False
     Dim Suchbegriff As String
     ''' <summary>
-    ''' Indices of words already asked in this form. Stays Nothing until the first question.
+    ''' Indices of words already asked in this form's current round. Stays Nothing until the first
+    ''' question.
     ''' </summary>
     Dim IndexAlt() As Integer
     Dim Index As Integer       'im Array.Index des Suchbegriffs
@@ -257,6 +258,8 @@ Public Class frmVokabeltrainer
             ' only empty strings as free.
             Antworten(Zufallszahl) = ""
         Next
+        ' Once every word has been asked, a new round begins with all of them.
+        If IsNothing(IndexAlt) = False AndAlso UBound(IndexAlt) + 1 >= WordCounter Then Erase IndexAlt
 Schleife1:
         Randomize()           'Zufallszahl berechnen
         ' Int(WordCounter * Rnd() + 1) - 1 yields 0 to WordCounter - 1. With WordCounter = 100 and

@@ -130,6 +130,7 @@ Module mdlSuche
         ' failed search. iCount = 0 ends with no result. Example: "Hartgeld" gives "Har*", then
         ' "Ha*", then "H*".
         Dim iCount As Integer = 3
+        Dim Start As Integer = IndexAehnWort
         Dim Abfrage As String
         Dim Ergebnis As Boolean
         AehnlWortFound = False
@@ -145,7 +146,7 @@ Module mdlSuche
                 Abfrage = Mid(CStr(ViewWB.Item(IndexWort).Item(0)), 1, iCount) & "*"
                 Do
                     ' The prefix comes from column 0 but is matched against the keywords of column
-                    ' 1. The search continues from IndexAehnWort, which the caller sets.
+                    ' 1. Each prefix is searched from IndexAehnWort as the caller set it.
                     Suche_Begriff(Abfrage, IndexAehnWort, Ergebnis)  ' Such ab, Ergebnis == false -> auch das vorhergehende nicht
                     If Ergebnis = True Then                          ' Wort wurde gefunden
                         ' Bestimme und Vergleiche, ob Wortart dieselbe, so diesen Eintrag anzeigen
@@ -158,6 +159,7 @@ Module mdlSuche
                     Else
                         AehnlWortFound = False
                         iCount -= 1         ' Suche mit veringerter Buchstabenanzahl starten
+                        IndexAehnWort = Start
                         Exit Do
                     End If
                 Loop

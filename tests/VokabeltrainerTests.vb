@@ -82,10 +82,33 @@ Public Class VokabeltrainerTests
     End Sub
 
     <Fact>
-    Sub AehnlichesWort_AmLetztenEintragDerAnsichtWirftNicht()
+    Sub Frage_NachAllenWoerternBeginntEineNeueRunde()
+        Assert.True(Trainer(
+            Sub(v)
+                Dim Gefragt As New HashSet(Of String)
+                For i As Integer = 0 To WordCounter
+                    Gefragt.Add(v.lblSuchbegriff.Text)
+                    Dim Richtig As String = Uebersetzung(v.lblSuchbegriff.Text)
+                    Antworten(v).First(Function(r) r.Text = Richtig).PerformClick()
+                    v.cmdOK.PerformClick()
+                Next
+                Assert.Equal(WordCounter, Gefragt.Count)
+                Assert.Equal(CStr(WordCounter + 1), v.lblRichtigAnz.Text)
+                v.Close()
+            End Sub))
+    End Sub
+
+    <Fact>
+    Sub AehnlichesWort_KuerzererAnfangUndLetzterEintrag()
+        ' "sto*" finds only stol itself and the adjective stor, so "st*" gives the noun stad.
+        Dim Index As Integer = 0
+        Dim Gefunden As Boolean
+        Suche_Aehnliches_Wort(ViewWB.Find("stol; -en; -ar"), Index, Gefunden)
+        Assert.True(Gefunden)
+        Assert.Equal("stad; -en; städer", CStr(ViewWB(Index)(0)))
+
         Dim Letzter As Integer = ViewWB.Count - 1
-        Dim Index As Integer = Letzter
-        Dim Gefunden As Boolean = True
+        Index = Letzter
         Suche_Aehnliches_Wort(Letzter, Index, Gefunden)
         Assert.False(Gefunden)
     End Sub

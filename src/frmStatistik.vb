@@ -129,6 +129,8 @@ Partial Public Class frmStatistik
                 Next i
             End If
         End If
+        Diagramm.Dispose() : StiftKontur.Dispose() : StiftLinien.Dispose() : SchriftfettK.Dispose()
+        SchriftfettU.Dispose() : FarbeSchwarz.Dispose() : FarbeGrau.Dispose()
 
     End Sub
 

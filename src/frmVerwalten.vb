@@ -112,9 +112,8 @@ Partial Public Class frmVerwalten
         ' Nothing is removed unless the current row is also selected.
         If grdTabelle.CurrentCell.RowNumber >= 0 And grdTabelle.IsSelected(grdTabelle.CurrentCell.RowNumber) Then
             For i = 0 To WB.Rows.Count - 1
-                ' Rows match on columns 0 and 2 only, and keywords are ignored. Only the first
-                ' match is removed.
-                If Neu(0) = WB.Rows(i).Item(0) And Neu(2) = WB.Rows(i).Item(2) Then
+                ' Rows match on all three columns. Only the first match is removed.
+                If Neu(0) = WB.Rows(i).Item(0) And Neu(1) = WB.Rows(i).Item(1) And Neu(2) = WB.Rows(i).Item(2) Then
                     lZeile = WB.Rows(i)
                     WB.Rows.Remove(lZeile)
                     txtSprache_1.Text = ""
@@ -273,12 +272,14 @@ Partial Public Class frmVerwalten
     Sub Kontr_Verbot_Zeichen(ByRef txtbox As TextBox)
 
         Dim i, tmp As Integer
-        Dim ChNew(1) As String
+        Dim ChNew(2) As String
 
         'verbotene Zeichen
         ChNew(0) = "$"
-        ' The boxes are multiline, so a line feed from Enter is stripped along with "$".
+        ' The boxes are multiline, so the carriage return and line feed from Enter are stripped
+        ' along with "$".
         ChNew(1) = Chr(10)
+        ChNew(2) = Chr(13)
 
         'Zeichen löschen und mit dem Cursor einrücken.
         For i = 0 To UBound(ChNew)
@@ -361,6 +362,7 @@ Partial Public Class frmVerwalten
         If Optionen.Woerterb = "Se_De" Then
             Dim frmDialog As New frmInvert
             frmDialog.ShowDialog()
+            frmDialog.Dispose()
         End If
 
     End Sub

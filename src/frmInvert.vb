@@ -201,10 +201,10 @@ Partial Public Class frmInvert
 
         Dim Entf_Pos As Integer
 
-        ' The grid row number is used directly as the index into EntfSyncInvWB; this only matches
-        ' while the DataView is neither sorted nor filtered.
+        ' The grid row number indexes the DataView the grid shows, so it stays right when a click
+        ' on a column header has sorted the view.
         Entf_Pos = Me.grdInvert.CurrentCell.RowNumber
-        del_Zeile = EntfSyncInvWB.Rows(Entf_Pos)
+        del_Zeile = ViewTables(Entf_Pos).Row
 
         Dim AnlegeZeile As DataRow = EntfDeSe.NewRow()
         AnlegeZeile(0) = del_Zeile(0)

@@ -106,7 +106,8 @@ Public Class WoerterbuchTests
                                 Dialog.cmdInvert.PerformClick()
                                 Dialog.cmdSync.PerformClick()
                                 Dialog.cmdSyncEntf.PerformClick()
-                                Entfernt = CStr(Dialog.EntfSyncInvWB.Rows(Dialog.grdInvert.CurrentCell.RowNumber)(0))
+                                Dialog.ViewTables.Sort = "Deutsch DESC"     ' as a click on the header sorts it
+                                Entfernt = CStr(Dialog.grdInvert(Dialog.grdInvert.CurrentCell.RowNumber, 0))
                                 Dialog.cmdEntfernen.PerformClick()
                                 Dialog.cmdSpeichern.PerformClick()
                                 Dialog.Close()

@@ -138,10 +138,9 @@ Module mdlDatenInOut
         ' the format Read_WB expects.
         For iCount = 0 To WB.Rows.Count - 1
             WriteToDisc.WriteLine("$")
-            ' TrimEnd with an empty array removes trailing white space.
-            WriteToDisc.WriteLine(CStr(WB.Rows(iCount)(0)).TrimEnd(New Char() {}))
-            WriteToDisc.WriteLine(CStr(WB.Rows(iCount)(1)).TrimEnd(New Char() {}))
-            WriteToDisc.WriteLine(CStr(WB.Rows(iCount)(2)).TrimEnd(New Char() {}))
+            WriteToDisc.WriteLine(CStr(WB.Rows(iCount)(0)).TrimEnd)
+            WriteToDisc.WriteLine(CStr(WB.Rows(iCount)(1)).TrimEnd)
+            WriteToDisc.WriteLine(CStr(WB.Rows(iCount)(2)).TrimEnd)
         Next
 
         WriteToDisc.Close()

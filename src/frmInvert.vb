@@ -197,7 +197,6 @@ Partial Public Class frmInvert
     End Sub
     Private Sub cmdEntfernen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEntfernen.Click
         Dim del_Zeile As DataRow
-        Dim Dateiname As String
 
         Dim Entf_Pos As Integer
 

@@ -46,7 +46,6 @@ Partial Public Class frmStatistik
         Dim SchriftfettK As New Font("Microsoft Sans Serif", 4, FontStyle.Bold)
         Dim SchriftfettU As New Font("Microsoft Sans Serif", 4)
         Dim FarbeSchwarz As New SolidBrush(Color.Black)
-        Dim FarbeGrau As New SolidBrush(Color.Gray)
         Dim Diagramm As Graphics
         DiagrammX = 18
 
@@ -130,7 +129,7 @@ Partial Public Class frmStatistik
             End If
         End If
         Diagramm.Dispose() : StiftKontur.Dispose() : StiftLinien.Dispose() : SchriftfettK.Dispose()
-        SchriftfettU.Dispose() : FarbeSchwarz.Dispose() : FarbeGrau.Dispose()
+        SchriftfettU.Dispose() : FarbeSchwarz.Dispose()
 
     End Sub
 

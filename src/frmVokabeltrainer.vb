@@ -241,7 +241,7 @@ Public Class frmVokabeltrainer
     ''' </summary>
     Private Sub Auswahl_Suchbegriff()
 
-        Dim Zufallszahl As Integer      'enthält die Zufallszahl
+        Dim iCount As Integer           'Schleifenzähler
         Dim rndBegriff As Integer       'Zufallszahl für die Auswahl der Suchbegriffe
         Dim rndFalsch As Integer        'Zufallszahl für die falschen Begriffe
         Dim rndRichtig As Integer       'Zufallszahl für den richtigen Ergebnisbegriff
@@ -253,10 +253,10 @@ Public Class frmVokabeltrainer
         Aehnlich = False
         'Zufallsgenerator berechnen
 
-        For Zufallszahl = 0 To 4
+        For iCount = 0 To 4
             ' The answers of the previous question must not remain, since the loops below treat
             ' only empty strings as free.
-            Antworten(Zufallszahl) = ""
+            Antworten(iCount) = ""
         Next
         ' Once every word has been asked, a new round begins with all of them.
         If IsNothing(IndexAlt) = False AndAlso UBound(IndexAlt) + 1 >= WordCounter Then Erase IndexAlt
@@ -272,8 +272,8 @@ Schleife1:
         If IsNothing(IndexAlt) = False Then
             ' A word is taken only if its index is not yet in IndexAlt. Otherwise a new index is
             ' drawn.
-            For Zufallszahl = 0 To UBound(IndexAlt)
-                If Index = IndexAlt(Zufallszahl) Then
+            For iCount = 0 To UBound(IndexAlt)
+                If Index = IndexAlt(iCount) Then
                     WordFound = True
                     Exit For
                 End If
@@ -303,7 +303,7 @@ Weiter:
         Antworten(rndRichtig) = CStr(ViewWB(Index)(2))
 
         'falsche Antworten berechnen (2 Worte)
-        For Zufallszahl = 0 To 1
+        For iCount = 0 To 1
             'Index der Antwort herausfinden
             Do
                 Randomize()
@@ -321,7 +321,7 @@ Weiter:
         Next
 
         'Ähnliche Antworten berechnen (2 Worte)
-        For Zufallszahl = 0 To 1
+        For iCount = 0 To 1
             ' The similar-word search starts again at row 0 for each of the two similar answers.
             rndBegriff = 0
 Schleife3a:
@@ -358,7 +358,7 @@ Schleife3a:
                     Exit For
                 End If
             Next rndFalsch
-        Next Zufallszahl
+        Next iCount
 
         lblSuchbegriff.Text = Suchbegriff
         rdbAntwort_1.Text = Antworten(0)
